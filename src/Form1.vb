@@ -129,9 +129,8 @@ Public Class Form1
                     ' length is harmless.
                     targetFilePath = txtTarget.Text & Mid(_fileData._fileInfo.FullName, _fileData.SearchPath.Length + 2, _fileData._fileInfo.FullName.Length - _fileData.SearchPath.Length + 1)
                 End If
-                ' This always finds a backslash, because the target text was given a trailing one
-                ' above.
-                targetDirectoryPath = targetFilePath.Substring(0, targetFilePath.LastIndexOf("\"))
+                ' The folder that holds the target file, on either path separator.
+                targetDirectoryPath = Path.GetDirectoryName(targetFilePath)
                 If chkExist.Checked Then
 
                     If FileIO.FileSystem.FileExists(targetFilePath) = False Then

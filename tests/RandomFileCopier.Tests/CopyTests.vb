@@ -2,6 +2,35 @@ Public Class CopyTests
     Inherits FormTest
 
     <Fact>
+    Public Sub StartCopiesEveryFileToItsPathRelativeToItsSourceWhenTheSizeAllows()
+        Dim pop As String = Folder("pop", "a.mp3", "Live/b.mp3"), rock As String = Folder("rock", "c.mp3", "Old/d.mp3")
+        Dim target As String = Folder("target")
+        Start("10", target, pop, rock)
+        For Each file In {"a.mp3", "Live/b.mp3"}
+            Assert.True(IO.File.Exists(Path.Combine(target, file)), file)
+            Assert.Contains("File: " & Path.Combine(pop, file), Results)
+        Next
+        For Each file In {"c.mp3", "Old/d.mp3"}
+            Assert.True(IO.File.Exists(Path.Combine(target, file)), file)
+            Assert.Contains("File: " & Path.Combine(rock, file), Results)
+        Next
+        Assert.Contains("Filecount for " & pop & " is 2", Results)
+        Assert.Contains("All available items prosessed!", Results)
+        Assert.Equal("Current total size copied: 4.0", Form.ToolStripStatusLabel1.Text)
+    End Sub
+
+    <Fact>
+    Public Sub StartStopsOnceTheCopiedTotalReachesTheSize()
+        Dim source As String = Folder("source", "a.mp3", "b.mp3", "Live/c.mp3", "Live/d.mp3")
+        Dim target As String = Folder("target")
+        Start("2", target, source)
+        Assert.Equal(2, Directory.GetFiles(target, "*", SearchOption.AllDirectories).Length)
+        Assert.Equal(2, Results.Count(Function(line) line.StartsWith("File: ")))
+        Assert.DoesNotContain("All available items prosessed!", Results)
+        Assert.Equal("Current total size copied: 2.0", Form.ToolStripStatusLabel1.Text)
+    End Sub
+
+    <Fact>
     Public Sub StartWithoutDirectoryStructureCopiesEveryFileIntoTheTarget()
         Dim source As String = Folder("source", "a.mp3", "Rock/b.mp3")
         Dim target As String = Folder("target")
