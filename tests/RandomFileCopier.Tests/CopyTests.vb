@@ -6,13 +6,9 @@ Public Class CopyTests
         Dim pop As String = Folder("pop", "a.mp3", "Live/b.mp3"), rock As String = Folder("rock", "c.mp3", "Old/d.mp3")
         Dim target As String = Folder("target")
         Start("10", target, pop, rock)
-        For Each file In {"a.mp3", "Live/b.mp3"}
-            Assert.True(IO.File.Exists(Path.Combine(target, file)), file)
-            Assert.Contains("File: " & Path.Combine(pop, file), Results)
-        Next
-        For Each file In {"c.mp3", "Old/d.mp3"}
-            Assert.True(IO.File.Exists(Path.Combine(target, file)), file)
-            Assert.Contains("File: " & Path.Combine(rock, file), Results)
+        For Each copied In {({pop, "a.mp3"}), ({pop, "Live/b.mp3"}), ({rock, "c.mp3"}), ({rock, "Old/d.mp3"})}
+            Assert.True(IO.File.Exists(Path.Combine(target, copied(1))), copied(1))
+            Assert.Contains("File: " & Path.Combine(copied(0), copied(1)), Results)
         Next
         Assert.Contains("Filecount for " & pop & " is 2", Results)
         Assert.Contains("All available items prosessed!", Results)
