@@ -86,7 +86,8 @@ Public Class Form1
                 For Each _fileInfo In _fileInfos
                     listedFileData = New FileData
                     listedFileData._fileInfo = _fileInfo
-                    listedFileData.SearchPath = lstSources.Items(counter)
+                    ' The source without a trailing separator, which a drive root such as "C:\" has.
+                    listedFileData.SearchPath = CStr(lstSources.Items(counter)).TrimEnd("\"c, "/"c)
                     fileDataCollection.Add(listedFileData)
                 Next
                 ' and tell user the total filecount.
@@ -124,8 +125,8 @@ Public Class Form1
                 Else
                     ' Mid is 1-based, so starting at SearchPath.Length + 2 skips the source folder
                     ' and its backslash. For example, "C:\Music" (8 chars) and
-                    ' "C:\Music\Rock\a.mp3" give "Rock\a.mp3". This assumes SearchPath has no
-                    ' trailing backslash. Mid stops at the end of the string, so an over-long
+                    ' "C:\Music\Rock\a.mp3" give "Rock\a.mp3". SearchPath is stored with no
+                    ' trailing separator. Mid stops at the end of the string, so an over-long
                     ' length is harmless.
                     targetFilePath = txtTarget.Text & Mid(_fileData._fileInfo.FullName, _fileData.SearchPath.Length + 2, _fileData._fileInfo.FullName.Length - _fileData.SearchPath.Length + 1)
                 End If
@@ -152,6 +153,7 @@ Public Class Form1
                         Directory.CreateDirectory(targetDirectoryPath)
                     End If
                     FileCopy(sourceFilePath, targetFilePath)
+                    alreadyExist = False
                 End If
 
                 ' Add result to listbox,
@@ -204,7 +206,10 @@ Public Class Form1
 
         If checkValues() Then
             Me.Cursor = Cursors.WaitCursor
+            ' The loop processes clicks, so Start is off until the run ends.
+            Button3.Enabled = False
             doTheCopy()
+            Button3.Enabled = True
             Me.Cursor = Cursors.Default
         End If
 
@@ -239,7 +244,9 @@ Public Class Form1
         For Each key As String In Registry.ClassesRoot.GetSubKeyNames
             ' Key names look like "HKEY_CLASSES_ROOT\.mp3", so element 1 is the subkey itself.
             ' Only extension keys start with ".".
-            val = Registry.ClassesRoot.OpenSubKey(key).Name.Split("\")(1)
+            Using subKey As RegistryKey = Registry.ClassesRoot.OpenSubKey(key)
+                val = subKey.Name.Split("\")(1)
+            End Using
             If val.First = "." Then
                 txtTypes.AutoCompleteCustomSource.Add(val)
             End If

@@ -5,7 +5,8 @@ Public Class CopyTests
     Public Sub StartCopiesEveryFileToItsPathRelativeToItsSourceWhenTheSizeAllows()
         Dim pop As String = Folder("pop", "a.mp3", "Live/b.mp3"), rock As String = Folder("rock", "c.mp3", "Old/d.mp3")
         Dim target As String = Folder("target")
-        Start("10", target, pop, rock)
+        ' A source with a trailing separator, as a drive root comes from the folder dialog.
+        Start("10", target, pop, rock & Path.DirectorySeparatorChar)
         For Each copied In {({pop, "a.mp3"}), ({pop, "Live/b.mp3"}), ({rock, "c.mp3"}), ({rock, "Old/d.mp3"})}
             Assert.True(IO.File.Exists(Path.Combine(target, copied(1))), copied(1))
             Assert.Contains("File: " & Path.Combine(copied(0), copied(1)), Results)
