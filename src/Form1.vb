@@ -61,7 +61,7 @@ Public Class Form1
         Dim alreadyExist As Boolean = False
         Dim counter As Integer
         Dim previousRandom As Integer
-        Dim collectionCount As Integer
+        Dim randomIndex As Integer
 
         Dim fileDataCollection As New Collection
 
@@ -102,14 +102,14 @@ Public Class Form1
             ResultListBox.TopIndex = ResultListBox.Items.Count - 1
 
             ' Get first random number,
-            collectionCount = Int(fileDataCollection.Count * Rnd() + 1)
+            randomIndex = Int(fileDataCollection.Count * Rnd() + 1)
             ' Loop until total size is reached or all files from collection are processed.
             Do While TotalSize < txtTotalSize.Text And fileDataCollection.Count <> 0
 
                 ' Get random number in range,
-                collectionCount = Int(fileDataCollection.Count * Rnd() + 1)
+                randomIndex = Int(fileDataCollection.Count * Rnd() + 1)
                 ' get the data item from there,
-                _fileData = fileDataCollection.Item(collectionCount)
+                _fileData = fileDataCollection.Item(randomIndex)
                 ' store the name,
                 sourceFilePath = _fileData._fileInfo.FullName
 
@@ -177,7 +177,7 @@ Public Class Form1
                 End If
 
                 ' Remove used value from collection.
-                fileDataCollection.Remove(collectionCount)
+                fileDataCollection.Remove(randomIndex)
 
                 ' Indicate that all items are gone,
                 If fileDataCollection.Count = 0 Then
